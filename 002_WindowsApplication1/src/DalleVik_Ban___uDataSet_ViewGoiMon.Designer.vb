@@ -5,10 +5,10 @@
  Global.System.ComponentModel.DesignerCategoryAttribute("code"),  _
  Global.System.ComponentModel.ToolboxItem(true),  _
  Global.System.Xml.Serialization.XmlSchemaProviderAttribute("GetTypedDataSetSchema"),  _
- Global.System.Xml.Serialization.XmlRootAttribute("DalleVik_Ban_ĐầuDataSet_ViewGoiMon"),  _
+ Global.System.Xml.Serialization.XmlRootAttribute("DalleVik_Ban_ĐầuDataSet"),  _
  Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "2.0.0.0"),  _
  Global.System.ComponentModel.Design.HelpKeywordAttribute("vs.data.DataSet")>  _
-Public Class DalleVik_Ban_ĐầuDataSet_ViewGoiMon
+Public Class DalleVik_Ban_ĐầuDataSet
     Inherits Global.System.Data.DataSet
     
     Private tableViewGoiMon As ViewGoiMonDataTable
@@ -106,7 +106,7 @@ Public Class DalleVik_Ban_ĐầuDataSet_ViewGoiMon
     
     <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
     Public Overrides Function Clone() As Global.System.Data.DataSet
-        Dim cln As DalleVik_Ban_ĐầuDataSet_ViewGoiMon = CType(MyBase.Clone,DalleVik_Ban_ĐầuDataSet_ViewGoiMon)
+        Dim cln As DalleVik_Ban_ĐầuDataSet = CType(MyBase.Clone,DalleVik_Ban_ĐầuDataSet)
         cln.InitVars
         cln.SchemaSerializationMode = Me.SchemaSerializationMode
         Return cln
@@ -170,9 +170,9 @@ Public Class DalleVik_Ban_ĐầuDataSet_ViewGoiMon
     
     <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
     Private Sub InitClass()
-        Me.DataSetName = "DalleVik_Ban_ĐầuDataSet_ViewGoiMon"
+        Me.DataSetName = "DalleVik_Ban_ĐầuDataSet"
         Me.Prefix = ""
-        Me.Namespace = "http://tempuri.org/DalleVik_Ban_ĐầuDataSet_ViewGoiMon.xsd"
+        Me.Namespace = "http://tempuri.org/DalleVik_Ban_ĐầuDataSet.xsd"
         Me.EnforceConstraints = true
         Me.SchemaSerializationMode = Global.System.Data.SchemaSerializationMode.IncludeSchema
         Me.tableViewGoiMon = New ViewGoiMonDataTable()
@@ -193,7 +193,7 @@ Public Class DalleVik_Ban_ĐầuDataSet_ViewGoiMon
     
     <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
     Public Shared Function GetTypedDataSetSchema(ByVal xs As Global.System.Xml.Schema.XmlSchemaSet) As Global.System.Xml.Schema.XmlSchemaComplexType
-        Dim ds As DalleVik_Ban_ĐầuDataSet_ViewGoiMon = New DalleVik_Ban_ĐầuDataSet_ViewGoiMon()
+        Dim ds As DalleVik_Ban_ĐầuDataSet = New DalleVik_Ban_ĐầuDataSet()
         Dim type As Global.System.Xml.Schema.XmlSchemaComplexType = New Global.System.Xml.Schema.XmlSchemaComplexType()
         Dim sequence As Global.System.Xml.Schema.XmlSchemaSequence = New Global.System.Xml.Schema.XmlSchemaSequence()
         Dim any As Global.System.Xml.Schema.XmlSchemaAny = New Global.System.Xml.Schema.XmlSchemaAny()
@@ -258,6 +258,8 @@ Public Class DalleVik_Ban_ĐầuDataSet_ViewGoiMon
         Private columnAnh As Global.System.Data.DataColumn
         
         Private columnTenMon As Global.System.Data.DataColumn
+        
+        Private columnIDGoiMon As Global.System.Data.DataColumn
         
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
         Public Sub New()
@@ -374,6 +376,7 @@ Public Class DalleVik_Ban_ĐầuDataSet_ViewGoiMon
             Me.columnThoiDiemGoi = MyBase.Columns("ThoiDiemGoi")
             Me.columnAnh = MyBase.Columns("Anh")
             Me.columnTenMon = MyBase.Columns("TenMon")
+            Me.columnIDGoiMon = MyBase.Columns("IDGoiMon")
         End Sub
         
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
@@ -387,6 +390,8 @@ Public Class DalleVik_Ban_ĐầuDataSet_ViewGoiMon
             Me.columnTenMon = New Global.System.Data.DataColumn("TenMon", GetType(String), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnTenMon)
             Me.columnTenMon.MaxLength = 50
+            Me.columnIDGoiMon = New Global.System.Data.DataColumn("IDGoiMon", GetType(Integer), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnIDGoiMon)
         End Sub
         
         <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
@@ -437,7 +442,7 @@ Public Class DalleVik_Ban_ĐầuDataSet_ViewGoiMon
         Public Shared Function GetTypedTableSchema(ByVal xs As Global.System.Xml.Schema.XmlSchemaSet) As Global.System.Xml.Schema.XmlSchemaComplexType
             Dim type As Global.System.Xml.Schema.XmlSchemaComplexType = New Global.System.Xml.Schema.XmlSchemaComplexType()
             Dim sequence As Global.System.Xml.Schema.XmlSchemaSequence = New Global.System.Xml.Schema.XmlSchemaSequence()
-            Dim ds As DalleVik_Ban_ĐầuDataSet_ViewGoiMon = New DalleVik_Ban_ĐầuDataSet_ViewGoiMon()
+            Dim ds As DalleVik_Ban_ĐầuDataSet = New DalleVik_Ban_ĐầuDataSet()
             Dim any1 As Global.System.Xml.Schema.XmlSchemaAny = New Global.System.Xml.Schema.XmlSchemaAny()
             any1.Namespace = "http://www.w3.org/2001/XMLSchema"
             any1.MinOccurs = New Decimal(0)
