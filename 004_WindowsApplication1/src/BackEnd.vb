@@ -75,7 +75,7 @@ Public Class BackEnd
         If rtn = MsgBoxResult.Yes Then
             Try
 
-                Dim connectionString As String = "Data Source=dbserver.example\SQLEXPRESS;Initial Catalog='DalleVik Ban Đầu';Integrated Security=True;Pooling=False"
+                Dim connectionString As String = My.Settings.DalleVik_Ban_ĐầuConnectionString & ";Pooling=False"
                 Dim sqlCommand As SqlCommand = New SqlCommand
                 sqlCommand.Connection = New SqlConnection(connectionString)
 
@@ -181,7 +181,7 @@ Public Class BackEnd
     ''' Adds a new 'opentime' row on every load; rows are never updated.
     ''' </summary>
     Private Sub TimeAttendantOpen()
-        Dim connectionString As String = "Data Source=dbserver.example\SQLEXPRESS;Initial Catalog='DalleVik Ban Đầu';Integrated Security=True;Pooling=False"
+        Dim connectionString As String = My.Settings.DalleVik_Ban_ĐầuConnectionString & ";Pooling=False"
         Dim sqlCommand As SqlCommand = New SqlCommand
         sqlCommand.Connection = New SqlConnection(connectionString)
         sqlCommand.Connection.Open()
@@ -202,7 +202,7 @@ Public Class BackEnd
     ''' Adds a new 'closetime' row each time the form closes.
     ''' </summary>
     Private Sub TimeAttendantClose()
-        Dim connectionString As String = "Data Source=dbserver.example\SQLEXPRESS;Initial Catalog='DalleVik Ban Đầu';Integrated Security=True;Pooling=False"
+        Dim connectionString As String = My.Settings.DalleVik_Ban_ĐầuConnectionString & ";Pooling=False"
         Dim sqlCommand As SqlCommand = New SqlCommand
         sqlCommand.Connection = New SqlConnection(connectionString)
         sqlCommand.Connection.Open()
@@ -255,7 +255,7 @@ Public Class BackEnd
         Dim conn As String
         ' Unlike the other connection strings here, pooling is left on, so the poll every 5000 ms
         ' can reuse a pooled connection.
-        conn = "Data Source=dbserver.example\SQLEXPRESS;Initial Catalog='DalleVik Ban Đầu';Integrated Security=True"
+        conn = My.Settings.DalleVik_Ban_ĐầuConnectionString
         Dim myCommand As SqlCommand
         myCommand = New SqlCommand
 
@@ -317,6 +317,16 @@ Public Class BackEnd
     End Sub
 
 
+    ' Mono's image cells can't format a NULL picture (a dish without one, or a table's total row)
+    ' and stop the program; such cells show no picture.
+    Private Sub DataGridView_CellFormatting(ByVal sender As Object, ByVal e As DataGridViewCellFormattingEventArgs) _
+    Handles DataGridView1.CellFormatting, DataGridView2.CellFormatting
+        If e.Value Is DBNull.Value AndAlso e.DesiredType Is GetType(Image) Then
+            e.Value = Nothing
+            e.FormattingApplied = True
+        End If
+    End Sub
+
     Private Sub DataGridView2_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView2.CellContentClick
 
     End Sub
@@ -334,7 +344,7 @@ Public Class BackEnd
         Me.Cursor = Cursors.AppStarting
 
         Try
-            conn = "Data Source=dbserver.example\SQLEXPRESS;Initial Catalog='DalleVik Ban Đầu';Integrated Security=True;Pooling=False"
+            conn = My.Settings.DalleVik_Ban_ĐầuConnectionString & ";Pooling=False"
             Dim sqlCommand As SqlCommand = New SqlCommand
             sqlCommand.Connection = New SqlConnection(conn)
 
@@ -435,7 +445,7 @@ Public Class BackEnd
             Dim command As SqlCommand
 
             Me.Cursor = Cursors.AppStarting
-            conn = "Data Source=dbserver.example\SQLEXPRESS;Initial Catalog='DalleVik Ban Đầu';Integrated Security=True;Pooling=False"
+            conn = My.Settings.DalleVik_Ban_ĐầuConnectionString & ";Pooling=False"
             command = New SqlCommand
 
 

@@ -43,15 +43,16 @@ SELECT g.BanID, g.ThoiDiemGoi, m.Anh, m.TenMon, g.IDGoiMon
 FROM GoiMon g JOIN Mon m ON m.MonID = g.MonID
 WHERE g.TrangThai = 'sansang'
 GO
+-- The items' SELECT comes last: the SQL Server stand-in takes the column types of a view from it.
 CREATE VIEW BackBillView AS
-SELECT g.BanID, m.DonGia, g.ThoiDiemPhucVu, m.TenMon, m.Anh
-FROM GoiMon g JOIN Mon m ON m.MonID = g.MonID
-WHERE g.TrangThai = 'daxong'
-UNION ALL
-SELECT g.BanID, SUM(m.DonGia), NULL, 'tong cong', NULL
+SELECT g.BanID, SUM(m.DonGia) AS DonGia, NULL AS ThoiDiemPhucVu, 'tong cong' AS TenMon, NULL AS Anh
 FROM GoiMon g JOIN Mon m ON m.MonID = g.MonID
 WHERE g.TrangThai = 'daxong'
 GROUP BY g.BanID
+UNION ALL
+SELECT g.BanID, m.DonGia, g.ThoiDiemPhucVu, m.TenMon, m.Anh
+FROM GoiMon g JOIN Mon m ON m.MonID = g.MonID
+WHERE g.TrangThai = 'daxong'
 GO
 CREATE VIEW ViewDoanhSo AS
 SELECT HoaDonID, BanID, TongTien, ThoiDiem FROM HoaDon

@@ -41,7 +41,7 @@ Namespace DalleVik_Ban_ĐầuDataSet3TableAdapters
         Inherits TableAdapterBase
 
         Public Overloads Function Fill(ByVal dataTable As DalleVik_Ban_ĐầuDataSet3.BackBillViewDataTable) As Integer
-            Return Fill(dataTable, "SELECT BanID, DonGia, ThoiDiemPhucVu, TenMon, Anh FROM BackBillView")
+            Return Fill(dataTable, "SELECT BanID, DonGia, ThoiDiemPhucVu, TenMon, Anh FROM BackBillView ORDER BY BanID, CASE TenMon WHEN 'tong cong' THEN 1 ELSE 0 END")
         End Function
     End Class
 End Namespace
