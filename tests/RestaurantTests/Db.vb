@@ -6,9 +6,14 @@ Imports System.Configuration
 ''' </summary>
 Friend Module Db
 
-    Friend Function ConnectionString() As String
+    ''' <summary>One of BackEnd's settings, as its configuration gives it.</summary>
+    Friend Function Setting(ByVal name As String) As String
         Dim section = CType(ConfigurationManager.GetSection("applicationSettings/WindowsApplication1.My.MySettings"), ClientSettingsSection)
-        Return section.Settings.Get("DalleVik_Ban_ĐầuConnectionString").Value.ValueXml.InnerText
+        Return section.Settings.Get(name).Value.ValueXml.InnerText
+    End Function
+
+    Friend Function ConnectionString() As String
+        Return Setting("DalleVik_Ban_ĐầuConnectionString")
     End Function
 
     ''' <summary>Runs a statement whose values are given as @p0, @p1, ... and returns its first value.</summary>
