@@ -490,7 +490,7 @@ Public Class BackEnd
 
         ' Navigate to the hoadon.aspx ASP.NET web   
         ' form; this fires the DocumentCompleted event.   
-        myWebBrowser.Navigate("http://www.restaurant.example/hoadon.aspx?banid=" & a)
+        myWebBrowser.Navigate(My.Settings.HoaDonUrl & a)
     End Sub
 
     Private Sub PrintDocument(ByVal sender As Object,
