@@ -20,8 +20,9 @@ Friend Module Ui
     ''' <summary>The values of one column of a grid, as text.</summary>
     Friend Function Column(ByVal grid As DataGridView, ByVal name As String) As List(Of String)
         Dim values As New List(Of String)
+        Dim index = grid.Columns.Cast(Of DataGridViewColumn)().First(Function(c) c.DataPropertyName = name).Index
         For Each row As DataGridViewRow In grid.Rows
-            values.Add(Convert.ToString(row.Cells(grid.Columns.Cast(Of DataGridViewColumn)().First(Function(c) c.DataPropertyName = name).Index).Value))
+            values.Add(Convert.ToString(row.Cells(index).Value))
         Next
         Return values
     End Function
