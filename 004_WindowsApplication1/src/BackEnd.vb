@@ -73,11 +73,10 @@ Public Class BackEnd
                         DataGridView1.CurrentRow.Cells(3).Value,
                      MsgBoxStyle.YesNoCancel, "Em đã làm xong món chưa?")
         If rtn = MsgBoxResult.Yes Then
+            Dim connectionString As String = My.Settings.DalleVik_Ban_ĐầuConnectionString & ";Pooling=False"
+            Dim sqlCommand As SqlCommand = New SqlCommand
+            sqlCommand.Connection = New SqlConnection(connectionString)
             Try
-
-                Dim connectionString As String = My.Settings.DalleVik_Ban_ĐầuConnectionString & ";Pooling=False"
-                Dim sqlCommand As SqlCommand = New SqlCommand
-                sqlCommand.Connection = New SqlConnection(connectionString)
 
                 sqlCommand.Connection.Open()
 
@@ -98,13 +97,13 @@ Public Class BackEnd
 
                 sqlCommand.ExecuteNonQuery()
 
-                sqlCommand.Connection.Close()
-
                 RefreshDataGridView1()
                 RefreshDataGridView2()
                 RefreshDataGridView3()
             Catch ex As Exception
                 MessageBox.Show("Error executing SQL: " & ex.Message, "btnExecute_Click()")
+            Finally
+                sqlCommand.Connection.Close()
             End Try
         End If
     End Sub
@@ -260,59 +259,69 @@ Public Class BackEnd
         myCommand = New SqlCommand
 
         myCommand.Connection = New SqlConnection(conn)
-        myCommand.Connection.Open()
+        ' Stopped until this tick ends, so no tick starts while this one waits for the sound or
+        ' shows an error.
+        Timer1.Stop()
+        Try
+            myCommand.Connection.Open()
 
-        myCommand.CommandText = ("select varvalue from AppScopeVar where varname='orderReq'    ")
+            myCommand.CommandText = ("select varvalue from AppScopeVar where varname='orderReq'    ")
 
-        xxx = CType(myCommand.ExecuteScalar(), String)
+            xxx = CType(myCommand.ExecuteScalar(), String)
 
-        ' Trim allows for padding in the stored value.
-        If Trim(xxx) = "New" Then
-            RefreshDataGridView1()
-            ' Reset after the refresh so the same request is not announced again on the next tick.
-            myCommand.CommandText = ("update AppScopeVar set varvalue='nonew' where varname='orderReq'")
-            myCommand.ExecuteNonQuery()
-            messCnt = 1
-            strOrdermess = "Reception, attention please! Customer is asking something: to drink"
-        End If
-
-
-        myCommand.CommandText = ("select varvalue from AppScopeVar where varname='BillReq'    ")
-        xxx = CType(myCommand.ExecuteScalar(), String)
-
-        ' Both flags are checked on every tick. If both are 'New', this message replaces the order
-        ' message, so only one alert is spoken.
-        If Trim(xxx) = "New" Then
-            RefreshDataGridView3()
-            myCommand.CommandText = ("update AppScopeVar set varvalue='nonew' where varname='BillReq'")
-            myCommand.ExecuteNonQuery()
-            strOrdermess = "Accounting, attention please! Customer is asking for: a bill"
-            messCnt = 1
-        End If
+            ' Trim allows for padding in the stored value.
+            If Trim(xxx) = "New" Then
+                RefreshDataGridView1()
+                ' Reset after the refresh so the same request is not announced again on the next tick.
+                myCommand.CommandText = ("update AppScopeVar set varvalue='nonew' where varname='orderReq'")
+                myCommand.ExecuteNonQuery()
+                messCnt = 1
+                strOrdermess = "Reception, attention please! Customer is asking something: to drink"
+            End If
 
 
-        '-----Play Sound
-        If messCnt = 1 Then 'New Order present
-            bPlayComplete = False
-            AxWindowsMediaPlayer1.URL = "c:\cegc.mid"
+            myCommand.CommandText = ("select varvalue from AppScopeVar where varname='BillReq'    ")
+            xxx = CType(myCommand.ExecuteScalar(), String)
 
-            ' Waits until PlayStateChange reports state 8 and sets bPlayComplete. DoEvents keeps
-            ' messages pumping so that event can arrive; other events, including another tick, can
-            ' also run while waiting.
-            While Not (bPlayComplete)
-                Application.DoEvents()
-            End While
+            ' Both flags are checked on every tick. If both are 'New', this message replaces the order
+            ' message, so only one alert is spoken.
+            If Trim(xxx) = "New" Then
+                RefreshDataGridView3()
+                myCommand.CommandText = ("update AppScopeVar set varvalue='nonew' where varname='BillReq'")
+                myCommand.ExecuteNonQuery()
+                strOrdermess = "Accounting, attention please! Customer is asking for: a bill"
+                messCnt = 1
+            End If
 
-            Try
-                sPlay.Speak(strOrdermess)
-            Catch ex As Exception
-                Dim err As String = ex.Message
-                MessageBox.Show("There was an error " & vbCrLf & err, "speak error", _
-                  MessageBoxButtons.OK, MessageBoxIcon.Error)
-            End Try
-        End If
 
-        myCommand.Connection.Close()
+            '-----Play Sound
+            If messCnt = 1 Then 'New Order present
+                bPlayComplete = False
+                AxWindowsMediaPlayer1.URL = "c:\cegc.mid"
+
+                ' Waits until PlayStateChange reports state 8 and sets bPlayComplete, for at most 30
+                ' seconds, as a missing or stalled sound never reports it. DoEvents keeps messages
+                ' pumping so that event can arrive; Timer1 is stopped, so no other tick runs meanwhile.
+                Dim playUntil As Date = Now.AddSeconds(30)
+                While Not (bPlayComplete) AndAlso Now < playUntil
+                    Application.DoEvents()
+                    Threading.Thread.Sleep(10)
+                End While
+
+                Try
+                    sPlay.Speak(strOrdermess)
+                Catch ex As Exception
+                    Dim err As String = ex.Message
+                    MessageBox.Show("There was an error " & vbCrLf & err, "speak error", _
+                      MessageBoxButtons.OK, MessageBoxIcon.Error)
+                End Try
+            End If
+        Catch ex As Exception
+            MessageBox.Show("Error executing SQL: " & ex.Message, "btnExecute_Click()")
+        Finally
+            myCommand.Connection.Close()
+            Timer1.Start()
+        End Try
 
     End Sub
 
@@ -343,10 +352,10 @@ Public Class BackEnd
 
         Me.Cursor = Cursors.AppStarting
 
+        conn = My.Settings.DalleVik_Ban_ĐầuConnectionString & ";Pooling=False"
+        Dim sqlCommand As SqlCommand = New SqlCommand
+        sqlCommand.Connection = New SqlConnection(conn)
         Try
-            conn = My.Settings.DalleVik_Ban_ĐầuConnectionString & ";Pooling=False"
-            Dim sqlCommand As SqlCommand = New SqlCommand
-            sqlCommand.Connection = New SqlConnection(conn)
 
 
             sqlCommand.Connection.Open()
@@ -413,7 +422,7 @@ Public Class BackEnd
                         RefreshDataGridView3()
                         RefreshDataGridView4()
                     Catch ex As Exception
-
+                        MessageBox.Show("Error executing SQL: " & ex.Message, "btnExecute_Click()")
                     End Try
                    
                 End If
@@ -425,10 +434,11 @@ Public Class BackEnd
                 RefreshDataGridView3()
             End If
 
-            sqlCommand.Connection.Close()
         Catch ex As Exception
             MessageBox.Show("Error executing SQL: " & ex.Message, "btnExecute_Click()")
 
+        Finally
+            sqlCommand.Connection.Close()
         End Try
         Me.Cursor = Cursors.Default
     End Sub
@@ -440,7 +450,9 @@ Public Class BackEnd
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         Dim strInput As String
         strInput = InputBox("Nhập mật khẩu", "Dành cho cấp Quản lý")
-        If strInput = "<MANAGER_PASSWORD>" Then
+        ' The password is the ManagerPassword setting. Compared as .NET strings, so that with no such
+        ' setting (Nothing) an empty input, as from Cancel, does not match.
+        If String.Equals(strInput, My.Settings.ManagerPassword) Then
             Dim conn As String
             Dim command As SqlCommand
 

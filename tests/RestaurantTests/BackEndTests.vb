@@ -100,6 +100,23 @@ Public Class BackEndTests
     End Sub
 
     <Fact>
+    Public Sub ADatabaseErrorWhileWritingTheBillIsShown()
+        Db.Order(1, 2, "daxong")
+        Dim form = Ui.OpenBackEnd()
+        Db.Scalar("alter table HoaDon_GoiMon rename to HoaDon_GoiMon_Off")
+        Try
+            Using answer As New DialogAnswerer("Yes")
+                Ui.Output(Sub() Ui.ClickCell(Ui.Grid(form, 3), 0, Ui.RowOf(Ui.Grid(form, 3), "GoiTTID", 2)))
+                Assert.Equal(2, answer.Messages.Count)
+                Assert.StartsWith("Error executing SQL: ", answer.Messages(1))
+            End Using
+        Finally
+            Db.Scalar("alter table HoaDon_GoiMon_Off rename to HoaDon_GoiMon")
+            form.Close()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub SettlingATableWithNothingServedMarksItEmpty()
         Db.Order(1, 3, "sansang")
         Dim form = Ui.OpenBackEnd()
@@ -137,14 +154,40 @@ Public Class BackEndTests
     End Sub
 
     <Fact>
+    Public Sub APollThatFailsShowsTheErrorAndPollsAgain()
+        Dim form = Ui.OpenBackEnd()
+        Try
+            Db.Scalar("alter table AppScopeVar rename to AppScopeVar_Off")
+            Using answer As New DialogAnswerer("OK")
+                Try
+                    Assert.True(Ui.WaitFor(Function() answer.Messages.Count > 0, 12))
+                Finally
+                    Db.Scalar("alter table AppScopeVar_Off rename to AppScopeVar")
+                End Try
+                Assert.StartsWith("Error executing SQL: ", answer.Messages(0))
+            End Using
+
+            Dim ordered = Db.Order(2, 4, "sansang")
+            Db.Scalar("update AppScopeVar set varvalue='New' where varname='orderReq'")
+            Ui.Output(Sub() Assert.True(Ui.WaitFor(Function() Ui.Column(Ui.Grid(form, 1), "IDGoiMon").Contains(ordered.ToString()), 12)))
+        Finally
+            form.Close()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub TheManagersPasswordEmptiesOrdersAndBillsAndReadiesEveryTable()
         Db.Order(1, 2, "sansang")
         Db.Order(3, 1, "daxong")
         Db.Scalar("insert into HoaDon (BanID, TongTien, ThoiDiem) values (4, 25000, getdate()); insert into HoaDon_GoiMon values (1, 1); " &
                   "update GoiTT set TrangThai='dangPV' where GoiTTID=2")
+        ' The password is whatever BackEnd's settings hold; the test puts its own there, as under the
+        ' test runner Mono's settings provider does not read the configuration file.
+        Dim settings = GetType(WindowsApplication1.BackEnd).Assembly.GetType("WindowsApplication1.My.MySettings").GetProperty("Default").GetValue(Nothing)
+        CType(settings, Configuration.SettingsBase)("ManagerPassword") = "the tests' password"
         Dim form = Ui.OpenBackEnd()
         Try
-            Using answer As New DialogAnswerer("OK", "<MANAGER_PASSWORD>")
+            Using answer As New DialogAnswerer("OK", "the tests' password")
                 CType(form.Controls("Button1"), Button).PerformClick()
                 Assert.Equal({"Nhập mật khẩu"}, answer.Messages)
             End Using

@@ -70,8 +70,8 @@ Friend Module Ui
 End Module
 
 ''' <summary>
-''' While it lives, answers every message or input box by pressing the named button, after typing
-''' the input if one is given, and keeps each box's message.
+''' While it lives, answers every message or input box by pressing the named button (or a box's only
+''' one), after typing the input if one is given, and keeps each box's message.
 ''' </summary>
 Friend Class DialogAnswerer
     Implements IDisposable
@@ -98,7 +98,9 @@ Friend Class DialogAnswerer
                 Messages.Add(controls.OfType(Of Label)().First().Text)
                 controls.OfType(Of TextBox)().First().Text = input
             End If
-            controls.OfType(Of Button)().First(Function(b) b.Text = button).PerformClick()
+            Dim buttons = controls.OfType(Of Button)()
+            Dim pressed = If(buttons.FirstOrDefault(Function(b) b.Text = button), buttons.Single())
+            pressed.PerformClick()
         Next
     End Sub
 

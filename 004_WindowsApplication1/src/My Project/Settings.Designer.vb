@@ -31,6 +31,14 @@ Namespace My
                 Return CType(Me("HoaDonUrl"), String)
             End Get
         End Property
+
+        'The manager's password for the reset; it is kept in the configuration only, not in the program.
+        <Global.System.Configuration.ApplicationScopedSettingAttribute()> _
+        Public ReadOnly Property ManagerPassword() As String
+            Get
+                Return CType(Me("ManagerPassword"), String)
+            End Get
+        End Property
     End Class
 End Namespace
 
