@@ -250,7 +250,7 @@ Public Class BackEnd
         ' Set to 1 when either request flag was 'New'; only then is the sound played.
         Dim messCnt = 0
         Dim strOrdermess As String = "All Staffs.. Attention please..."
-        Dim xxx As String
+        Dim requestFlag As String
         Dim conn As String
         ' Unlike the other connection strings here, pooling is left on, so the poll every 5000 ms
         ' can reuse a pooled connection.
@@ -267,10 +267,10 @@ Public Class BackEnd
 
             myCommand.CommandText = ("select varvalue from AppScopeVar where varname='orderReq'    ")
 
-            xxx = CType(myCommand.ExecuteScalar(), String)
+            requestFlag = CType(myCommand.ExecuteScalar(), String)
 
             ' Trim allows for padding in the stored value.
-            If Trim(xxx) = "New" Then
+            If Trim(requestFlag) = "New" Then
                 RefreshDataGridView1()
                 ' Reset after the refresh so the same request is not announced again on the next tick.
                 myCommand.CommandText = ("update AppScopeVar set varvalue='nonew' where varname='orderReq'")
@@ -281,11 +281,11 @@ Public Class BackEnd
 
 
             myCommand.CommandText = ("select varvalue from AppScopeVar where varname='BillReq'    ")
-            xxx = CType(myCommand.ExecuteScalar(), String)
+            requestFlag = CType(myCommand.ExecuteScalar(), String)
 
             ' Both flags are checked on every tick. If both are 'New', this message replaces the order
             ' message, so only one alert is spoken.
-            If Trim(xxx) = "New" Then
+            If Trim(requestFlag) = "New" Then
                 RefreshDataGridView3()
                 myCommand.CommandText = ("update AppScopeVar set varvalue='nonew' where varname='BillReq'")
                 myCommand.ExecuteNonQuery()
@@ -311,8 +311,7 @@ Public Class BackEnd
                 Try
                     sPlay.Speak(strOrdermess)
                 Catch ex As Exception
-                    Dim err As String = ex.Message
-                    MessageBox.Show("There was an error " & vbCrLf & err, "speak error", _
+                    MessageBox.Show("There was an error " & vbCrLf & ex.Message, "speak error", _
                       MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End Try
             End If
@@ -345,10 +344,10 @@ Public Class BackEnd
     ByVal e As DataGridViewCellEventArgs) _
     Handles DataGridView3.CellClick
 
-        Dim xxx As String
+        Dim total As String
         Dim rtn As MsgBoxResult
         Dim conn As String
-        Dim i As Integer
+        Dim banId As Integer
 
         Me.Cursor = Cursors.AppStarting
 
@@ -361,23 +360,23 @@ Public Class BackEnd
             sqlCommand.Connection.Open()
             ' Cells(0) is GoiTTID, shown as "Bàn ID"; the same value is used as banid, so a GoiTT
             ' row is keyed by table number.
-            i = CInt(DataGridView3.CurrentRow.Cells(0).Value)
+            banId = CInt(DataGridView3.CurrentRow.Cells(0).Value)
             ' This one @banid parameter serves every statement run on this command below,
             ' including the empty-table branch.
-            sqlCommand.Parameters.AddWithValue("@banid", i)
+            sqlCommand.Parameters.AddWithValue("@banid", banId)
 
             'Show Total of TT table
             sqlCommand.CommandText = "select dongia from backbillview where banid=@banid and tenmon='tong cong'"
 
-            xxx = CType(sqlCommand.ExecuteScalar(), String)
+            total = CType(sqlCommand.ExecuteScalar(), String)
             ' Only a total above zero counts as an open bill; otherwise the table is marked
             ' 'bantrong'.
-            If (xxx > 0) Then
-                rtn = MsgBox("_" & "Bàn số " & i & ", tổng cộng " & xxx, MsgBoxStyle.YesNoCancel, "Bàn số " & i & "đã thanh toán?")
+            If (total > 0) Then
+                rtn = MsgBox("_" & "Bàn số " & banId & ", tổng cộng " & total, MsgBoxStyle.YesNoCancel, "Bàn số " & banId & "đã thanh toán?")
 
                 If rtn = MsgBoxResult.Yes Then
                     Try
-                        PrintHelpPage(i)
+                        PrintHelpPage(banId)
                         ' Waits until PrintDocument sets bPrintComplete; DocumentCompleted only
                         ' fires while messages are pumped. The bill is printed before any of the
                         ' rows below are written.
@@ -388,7 +387,7 @@ Public Class BackEnd
                         bPrintComplete = False
                         'In Print Bill
 
-                        sqlCommand.Parameters.AddWithValue("@tongtien", xxx)
+                        sqlCommand.Parameters.AddWithValue("@tongtien", total)
                         sqlCommand.CommandText = _
                                 "insert into hoadon (banid,tongtien,thoidiem) values (" _
                                                 & "@banid, " _
@@ -492,7 +491,7 @@ Public Class BackEnd
     ''' <summary>
     ''' The table number arrives as a String and is appended to the query string.
     ''' </summary>
-    Private Sub PrintHelpPage(ByVal a As String)
+    Private Sub PrintHelpPage(ByVal banId As String)
         'Print a Web page with the specified URL   
         Dim myWebBrowser As WebBrowser
 
@@ -502,7 +501,7 @@ Public Class BackEnd
 
         ' Navigate to the hoadon.aspx ASP.NET web   
         ' form; this fires the DocumentCompleted event.   
-        myWebBrowser.Navigate(My.Settings.HoaDonUrl & a)
+        myWebBrowser.Navigate(My.Settings.HoaDonUrl & banId)
     End Sub
 
     Private Sub PrintDocument(ByVal sender As Object,
@@ -524,9 +523,7 @@ Public Class BackEnd
 
     '------------Sound
     Private Sub AxWindowsMediaPlayer1_PlayStateChange(ByVal sender As Object, ByVal e As AxWMPLib._WMPOCXEvents_PlayStateChangeEvent) Handles AxWindowsMediaPlayer1.PlayStateChange
-        Dim cc As Integer = CType(e.newState, Integer)
-
-        Select Case cc
+        Select Case e.newState
             ' State 8 is MediaEnded.
             Case 8
                 'if it's MediaEnded:
